@@ -1,0 +1,61 @@
+Imports FileSieve.Common
+Imports FileSieve.Collections
+Imports System.IO
+Imports BiQubic.Suite.Core
+Namespace Core.Methods
+Public Class Words
+
+#Region "Initialisation"
+    Friend Shared Name As String = "Words"
+    Friend Shared Settings As WordsSettings = New WordsSettings
+
+    Public Shared Sub Initialise()
+
+    End Sub
+
+    Public Shared Sub Finalise()
+
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' Splits the name on space, comma, period, colon and "!", and drops empty pieces. When the
+    ''' extension is included, it becomes a word of its own.
+    ''' </summary>
+    Public Shared Function ProcessItem(ByRef pItem As ProcessItem) As String
+        Dim ReturnLocation As String = ""
+        Dim wFilename As String
+
+        wFilename = Path.GetFileNameWithoutExtension(pItem.File)
+        Dim PastTotalWords As Integer = Settings._TotalWords
+        If Settings._IncludeExtension = True Then wFilename = pItem.File
+        Dim singleWords As String() = wFilename.Split(" ,.:!".ToCharArray)
+        singleWords = BiQubic.Suite.Core.String.RemoveEmptyElementsFromStringArray(singleWords)
+
+        If Settings._TotalWords = 1 Then
+            ' A FirstWord beyond the word count throws IndexOutOfRangeException.
+            ReturnLocation = singleWords(Settings._FirstWord - 1)
+        Else
+            If Settings._TotalWords - 1 > singleWords.Length - 1 Then PastTotalWords = singleWords.Length - 1
+            If Settings._TotalWords <= singleWords.Length Then
+                ' Each word is prefixed with a space. For example, "a b c d" with FirstWord 1 and
+                ' TotalWords 3 gives " a b c".
+                For i As Integer = Settings._FirstWord - 1 To PastTotalWords - 1
+                    ReturnLocation &= " " & singleWords(i)
+                Next
+            Else
+                ReturnLocation = singleWords(0)
+            End If
+            ReturnLocation = ReturnLocation.Substring(0)
+        End If
+
+        If Settings._TrimCharacters.Length > 0 Then
+            ReturnLocation = ReturnLocation.Trim(Settings._TrimCharacters.ToCharArray)
+        End If
+
+        If Settings._TrimSpaces = True Then ReturnLocation = ReturnLocation.Trim
+        Return ReturnLocation
+    End Function
+
+End Class
+End Namespace
