@@ -1,12 +1,12 @@
-Imports VellaZa.Suite.FileSystem, FileSieve.Core.RuntimeSettings
+Imports BiQubic.Suite.FileSystem, FileSieve.Core.RuntimeSettings
 Imports FileSieve.Forms
 Imports FileSieve.Utilities.Common
-Imports VellaZa.Suite.Core
+Imports BiQubic.Suite.Core
 Namespace Common
 	Friend Class Forms
 		Friend Shared Main As Main
 		Friend Shared Methods As frmMethods
-		Friend Shared Modifiers As Modifiers
+		Friend Shared Modifiers As FileSieve.Forms.Modifiers
 		Friend Shared Simulation As frmSimulation
 		Friend Shared Profiles As frmProfiles
 		Friend Shared Settings As frmSettings

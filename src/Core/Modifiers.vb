@@ -35,10 +35,10 @@ Namespace Core
                 Select Case RuntimeSettings.Modifiers.FilenameCasing
                     Case Core.Modifiers.ModifierFlag.LowerCase : processedFilename = processedFilename.ToLower
                     Case Core.Modifiers.ModifierFlag.UpperCase : processedFilename = processedFilename.ToUpper
-                    Case Core.Modifiers.ModifierFlag.RandomCase : processedFilename = VellaZa.Suite.Core.String.RandomCase(processedFilename)
-                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : processedFilename = VellaZa.Suite.Core.String.CapitaliseInitial(processedFilename)
-                    Case Modifiers.ModifierFlag.WordCapitalisation : processedFilename = VellaZa.Suite.Core.String.CapitaliseWords(processedFilename, RuntimeSettings.Modifiers.FilenameIgnore)
-                    Case Core.Modifiers.ModifierFlag.AlternateCase : processedFilename = VellaZa.Suite.Core.String.AlternateCase(processedFilename)
+                    Case Core.Modifiers.ModifierFlag.RandomCase : processedFilename = BiQubic.Suite.Core.String.RandomCase(processedFilename)
+                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : processedFilename = BiQubic.Suite.Core.String.CapitaliseInitial(processedFilename)
+                    Case Modifiers.ModifierFlag.WordCapitalisation : processedFilename = BiQubic.Suite.Core.String.CapitaliseWords(processedFilename, RuntimeSettings.Modifiers.FilenameIgnore)
+                    Case Core.Modifiers.ModifierFlag.AlternateCase : processedFilename = BiQubic.Suite.Core.String.AlternateCase(processedFilename)
                 End Select
 
                 'Process force lower replacements
@@ -65,9 +65,9 @@ Namespace Core
                 Select Case RuntimeSettings.Modifiers.ExtensionCasing
                     Case Core.Modifiers.ModifierFlag.LowerCase : processedExtension = processedExtension.ToLower
                     Case Core.Modifiers.ModifierFlag.UpperCase : processedExtension = processedExtension.ToUpper
-                    Case Core.Modifiers.ModifierFlag.RandomCase : processedExtension = VellaZa.Suite.Core.String.RandomCase(processedExtension)
-                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : processedExtension = VellaZa.Suite.Core.String.CapitaliseInitial(processedExtension)
-                    Case Core.Modifiers.ModifierFlag.AlternateCase : processedExtension = VellaZa.Suite.Core.String.AlternateCase(processedExtension)
+                    Case Core.Modifiers.ModifierFlag.RandomCase : processedExtension = BiQubic.Suite.Core.String.RandomCase(processedExtension)
+                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : processedExtension = BiQubic.Suite.Core.String.CapitaliseInitial(processedExtension)
+                    Case Core.Modifiers.ModifierFlag.AlternateCase : processedExtension = BiQubic.Suite.Core.String.AlternateCase(processedExtension)
                 End Select
 
                 If processedExtension.StartsWith(".") = False Then processedExtension = "." & processedExtension
@@ -92,10 +92,10 @@ Namespace Core
                 Select Case RuntimeSettings.Modifiers.PathCasing
                     Case Core.Modifiers.ModifierFlag.LowerCase : Return path.ToLower
                     Case Core.Modifiers.ModifierFlag.UpperCase : Return path.ToUpper
-                    Case Core.Modifiers.ModifierFlag.RandomCase : Return VellaZa.Suite.Core.String.RandomCase(path)
-                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : Return VellaZa.Suite.Core.String.CapitaliseInitial(path)
-                    Case Core.Modifiers.ModifierFlag.WordCapitalisation : Return VellaZa.Suite.Core.String.CapitaliseWords(path, RuntimeSettings.Modifiers.PathIgnore)
-                    Case Core.Modifiers.ModifierFlag.AlternateCase : Return VellaZa.Suite.Core.String.AlternateCase(path)
+                    Case Core.Modifiers.ModifierFlag.RandomCase : Return BiQubic.Suite.Core.String.RandomCase(path)
+                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : Return BiQubic.Suite.Core.String.CapitaliseInitial(path)
+                    Case Core.Modifiers.ModifierFlag.WordCapitalisation : Return BiQubic.Suite.Core.String.CapitaliseWords(path, RuntimeSettings.Modifiers.PathIgnore)
+                    Case Core.Modifiers.ModifierFlag.AlternateCase : Return BiQubic.Suite.Core.String.AlternateCase(path)
                 End Select
             End If
 

@@ -7,9 +7,9 @@ Imports System.Collections.Generic
 Imports System.IO
 Imports System.Windows.Forms
 Imports System.Threading
-Imports VellaZa.Suite.Core
-Imports VellaZa.Suite.FileSystem
-Imports VellaZa.Suite.Controls
+Imports BiQubic.Suite.Core
+Imports BiQubic.Suite.FileSystem
+Imports BiQubic.Suite.Controls
 
 Namespace Core
     ''' <summary>
