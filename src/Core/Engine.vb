@@ -499,6 +499,8 @@ Class Engine
 				End If
 			Catch ex As Exception
 				ErrorMessage &= ControlChars.CrLf & ControlChars.Tab & RuntimeSettings.SourceDirectories(Counter)
+				' A folder that fails adds nothing; the previous folder's files are not added again.
+				Sources = Nothing
 			End Try
 
 			If Not Sources Is Nothing Then

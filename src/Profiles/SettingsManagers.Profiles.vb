@@ -22,7 +22,7 @@ Class IO
     ''' </summary>
     Friend Shared Sub LoadIndices()
 
-        With Forms.Main
+        With Common.Forms.Main
             .cboProfiles.Items.Clear()
         End With
 
@@ -34,7 +34,7 @@ Class IO
         Catch ex As Exception : End Try
 
         Dim iLastIndex As Integer = BiQubic.Suite.FileSystem.INI.ReadInteger("Profiles", "Last Selected", 0, Common.Locations.File.Settings)
-        With Forms.Main
+        With Common.Forms.Main
             .cboProfiles.Items.Clear()
             For Each sProfile In aProfile
                 sProfile = System.IO.path.GetFileNameWithoutExtension(sProfile)
@@ -65,7 +65,7 @@ Class IO
 
         ' An empty name leaves the current method; an unknown one falls back to Standard A-Z.
         SelectMethodViaName(sMethodTitle)
-        Forms.Main.txtDestination.Text = BiQubic.Suite.FileSystem.INI.ReadString("Destination", "Directory", Forms.Main.txtDestination.Text, name)
+        Common.Forms.Main.txtDestination.Text = BiQubic.Suite.FileSystem.INI.ReadString("Destination", "Directory", Common.Forms.Main.txtDestination.Text, name)
 
         Core.RuntimeSettings.Modifiers.Path = BiQubic.Suite.FileSystem.INI.ReadBoolean("Modifiers", "Path", Core.RuntimeSettings.Modifiers.Path, name)
         Core.RuntimeSettings.Modifiers.Filename = BiQubic.Suite.FileSystem.INI.ReadBoolean("Modifiers", "Filename", Core.RuntimeSettings.Modifiers.Filename, name)
@@ -81,16 +81,16 @@ Class IO
         Core.RuntimeSettings.Modifiers.FilenameForceUpper = BiQubic.Suite.FileSystem.INI.ReadString("Modifiers", "Filename Force Upper", Core.RuntimeSettings.Modifiers.FilenameForceUpper, name)
 
         ' Codes match those Save writes; any other value leaves the buttons as they are.
-        If iCopyMode = 0 Then Forms.Main.optCopyMode_Copy.Checked = True
-        If iCopyMode = 1 Then Forms.Main.optCopyMode_Move.Checked = True
-        If iCopyMode = 2 Then Forms.Main.optCopyMode_Simulation.Checked = True
+        If iCopyMode = 0 Then Common.Forms.Main.optCopyMode_Copy.Checked = True
+        If iCopyMode = 1 Then Common.Forms.Main.optCopyMode_Move.Checked = True
+        If iCopyMode = 2 Then Common.Forms.Main.optCopyMode_Simulation.Checked = True
 
-        Forms.Main.chkProcessFiles.Checked = BiQubic.Suite.FileSystem.INI.ReadBoolean("Process Mode", "Files", True, name)
-        Forms.Main.chkProcessFolders.Checked = BiQubic.Suite.FileSystem.INI.ReadBoolean("Process Mode", "Folders", False, name)
-        Forms.Main.chkProcessRecurse.Checked = BiQubic.Suite.FileSystem.INI.ReadBoolean("Process Mode", "Recurse", True, name)
+        Common.Forms.Main.chkProcessFiles.Checked = BiQubic.Suite.FileSystem.INI.ReadBoolean("Process Mode", "Files", True, name)
+        Common.Forms.Main.chkProcessFolders.Checked = BiQubic.Suite.FileSystem.INI.ReadBoolean("Process Mode", "Folders", False, name)
+        Common.Forms.Main.chkProcessRecurse.Checked = BiQubic.Suite.FileSystem.INI.ReadBoolean("Process Mode", "Recurse", True, name)
 
 
-        With Forms.Main
+        With Common.Forms.Main
             .lvwSource.Items.Clear()
             ' Entries are read by index up to Total; a missing entry adds a blank source, and
             ' Total 0 leaves the list empty.
@@ -103,16 +103,16 @@ Class IO
 
     End Sub
     ''' <summary>
-    ''' Writes the main window state to the profile file; nothing is written while startup is in
-    ''' progress.
+    ''' Writes the main window state to the profile file; nothing is written while startup or a
+    ''' profile load is in progress.
     ''' </summary>
     Friend Shared Sub Save(ByVal name As String)
 
-        If Common.Startup.IsStarting Then Exit Sub
+        If Common.Startup.IsStarting OrElse IsLoading Then Exit Sub
 
         name = System.IO.path.Combine(Common.Locations.Path.Profiles, name & ".ini")
 
-        BiQubic.Suite.FileSystem.INI.Write("Destination", "Directory", Forms.Main.txtDestination.Text, name)
+        BiQubic.Suite.FileSystem.INI.Write("Destination", "Directory", Common.Forms.Main.txtDestination.Text, name)
         BiQubic.Suite.FileSystem.INI.Write("Options", "Method", Core.RuntimeSettings.Method.Title, name)
 
         BiQubic.Suite.FileSystem.INI.Write("Modifiers", "Path", Core.RuntimeSettings.Modifiers.Path, name)
@@ -130,22 +130,22 @@ Class IO
 
         ' Same 0/1/2 codes Load reads; with no button checked, 0 is stored.
         Dim iCopyMode As Integer = 0
-        If Forms.Main.optCopyMode_Copy.Checked Then iCopyMode = 0
-        If Forms.Main.optCopyMode_Move.Checked Then iCopyMode = 1
-        If Forms.Main.optCopyMode_Simulation.Checked Then iCopyMode = 2
+        If Common.Forms.Main.optCopyMode_Copy.Checked Then iCopyMode = 0
+        If Common.Forms.Main.optCopyMode_Move.Checked Then iCopyMode = 1
+        If Common.Forms.Main.optCopyMode_Simulation.Checked Then iCopyMode = 2
         BiQubic.Suite.FileSystem.INI.Write("CopyMode", "Mode", iCopyMode, name)
 
-        BiQubic.Suite.FileSystem.INI.Write("Process Mode", "Files", Forms.Main.chkProcessFiles.Checked, name)
-        BiQubic.Suite.FileSystem.INI.Write("Process Mode", "Folders", Forms.Main.chkProcessFolders.Checked, name)
-        BiQubic.Suite.FileSystem.INI.Write("Process Mode", "Recurse", Forms.Main.chkProcessRecurse.Checked, name)
+        BiQubic.Suite.FileSystem.INI.Write("Process Mode", "Files", Common.Forms.Main.chkProcessFiles.Checked, name)
+        BiQubic.Suite.FileSystem.INI.Write("Process Mode", "Folders", Common.Forms.Main.chkProcessFolders.Checked, name)
+        BiQubic.Suite.FileSystem.INI.Write("Process Mode", "Recurse", Common.Forms.Main.chkProcessRecurse.Checked, name)
 
 
         ' Cleared first so a shorter list leaves no stale keys; going from 5 sources to 3 would
         ' otherwise keep Entry 3 and Entry 4.
         BiQubic.Suite.FileSystem.INI.DeleteSection("Sources", name)
-        BiQubic.Suite.FileSystem.INI.Write("Sources", "Total", Forms.Main.lvwSource.Items.Count.ToString, name)
-        For i As Integer = 0 To Forms.Main.lvwSource.Items.Count - 1
-            BiQubic.Suite.FileSystem.INI.Write("Sources", "Entry " & i.ToString, Forms.Main.lvwSource.Items(i).Text, name)
+        BiQubic.Suite.FileSystem.INI.Write("Sources", "Total", Common.Forms.Main.lvwSource.Items.Count.ToString, name)
+        For i As Integer = 0 To Common.Forms.Main.lvwSource.Items.Count - 1
+            BiQubic.Suite.FileSystem.INI.Write("Sources", "Entry " & i.ToString, Common.Forms.Main.lvwSource.Items(i).Text, name)
         Next
 
     End Sub

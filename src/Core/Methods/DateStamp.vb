@@ -56,8 +56,7 @@ Namespace Core.Methods
                 Select Case Settings._mode
 					Case DateStampSettings.ModeFlag.ProcessIfOlder
                         ' The comparison includes the time of day. TargetDate defaults to
-                        ' midnight, so ProcessIfExact matches only a stamp at exactly that
-                        ' instant; a file stamped 10:30 that day counts as newer.
+                        ' midnight, so a file stamped 10:30 that day counts as newer.
                         If dateStampEffective < Settings._targetDate Then
                             pItem.DestinationFilename = IO.Path.Combine(pItem.DestinationRoot, pItem.File)
                         Else
@@ -72,7 +71,8 @@ Namespace Core.Methods
                             processedDir = Nothing
                         End If
 					Case DateStampSettings.ModeFlag.ProcessIfExact
-                        If dateStampEffective = Settings._targetDate Then
+                        ' TargetDate is a day, so the stamp's day is compared.
+                        If dateStampEffective.Date = Settings._targetDate.Date Then
                             pItem.DestinationFilename = IO.Path.Combine(pItem.DestinationRoot, pItem.File)
                         Else
                             processedDir = Nothing

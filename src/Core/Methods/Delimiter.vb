@@ -36,12 +36,17 @@ Namespace Core.Methods
             ' 1, the count is 7.
             If Settings.CountTo = 0 Then iCountTo = processedString.Length - (Settings.StartFrom - 1)
             ' StartFrom - 1 plus the count must not exceed the string's length, or IndexOf throws
-            ' ArgumentOutOfRangeException. For example, CountTo 10 on a 7-character name throws.
+            ' ArgumentOutOfRangeException. For example, CountTo 10 on a 7-character name throws,
+            ' and such an item goes to CatchAllDirectory.
             ' The string overload compares using the current culture.
-            iDelimiterAt = processedString.IndexOf( _
-                            Settings.DelimitString, _
-                            Settings.StartFrom - 1, _
-                            iCountTo)
+            Try
+                iDelimiterAt = processedString.IndexOf( _
+                                Settings.DelimitString, _
+                                Settings.StartFrom - 1, _
+                                iCountTo)
+            Catch ex As ArgumentOutOfRangeException
+                Return Settings.CatchAllDirectory
+            End Try
             If iDelimiterAt = -1 Then Return Settings.CatchAllDirectory
             ' Moves the cut point past a single-character delimiter to include or exclude it. For
             ' "ab-cd": ReadToDelimiter gives "ab" or "ab-", and ReadFromDelimiter gives "cd" or

@@ -31,9 +31,10 @@ Public Class Words
         If Settings._IncludeExtension = True Then wFilename = pItem.File
         Dim singleWords As String() = wFilename.Split(" ,.:!".ToCharArray)
         singleWords = BiQubic.Suite.Core.String.RemoveEmptyElementsFromStringArray(singleWords)
+        ' A name with fewer words than FirstWord, or none, goes to the catch-all directory.
+        If singleWords.Length < Settings._FirstWord Then Return Settings._CatchAllDirectory
 
         If Settings._TotalWords = 1 Then
-            ' A FirstWord beyond the word count throws IndexOutOfRangeException.
             ReturnLocation = singleWords(Settings._FirstWord - 1)
         Else
             If Settings._TotalWords - 1 > singleWords.Length - 1 Then PastTotalWords = singleWords.Length - 1
