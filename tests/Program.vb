@@ -74,6 +74,9 @@ Friend Class Program
             Select(Function(f) f.Substring(folder.Length + 1).Replace("\", "/")).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray
     End Function
 
+    ''' <summary>Whether Run ticks "Recurse Folders for Files".</summary>
+    Friend Shared Recurse As Boolean
+
     ''' <summary>
     ''' Sets the main window as a user does and presses Start; waits for the run to end and gives
     ''' back its log.
@@ -87,7 +90,7 @@ Friend Class Program
                Next
                Main.txtDestination.Text = destination
                Main.chkProcessFiles.Checked = True
-               Main.chkProcessRecurse.Checked = False
+               Main.chkProcessRecurse.Checked = Recurse
                Main.optCopyMode_Copy.Checked = (mode = Core.Enumerations.CopyMode.Copy)
                Main.optCopyMode_Move.Checked = (mode = Core.Enumerations.CopyMode.Move)
                Main.optCopyMode_Simulation.Checked = (mode = Core.Enumerations.CopyMode.Simulation)
