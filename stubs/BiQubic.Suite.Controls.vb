@@ -1,7 +1,5 @@
 ' Stand-in for the BiQubic.Suite.Controls library, which can't be had: the gradient panel and
 ' the separator line that FileSieve's forms use, with only the members their designers set.
-Imports System.Drawing.Drawing2D
-Imports System.Drawing.Text
 
 Namespace BiQubic.Suite.Controls
 

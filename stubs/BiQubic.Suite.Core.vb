@@ -1,7 +1,5 @@
 ' Stand-in for the BiQubic.Suite.Core library, which can't be had: string casing helpers and
 ' conversions, with only the members FileSieve calls.
-Imports System.Globalization
-Imports System.Text.RegularExpressions
 
 Namespace BiQubic.Suite.Core
 

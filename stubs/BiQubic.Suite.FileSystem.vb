@@ -1,8 +1,6 @@
 ' Stand-in for the BiQubic.Suite.FileSystem library, which can't be had: INI files, file and
 ' folder helpers, attribute tests and the file owner, with only the members FileSieve calls.
 ' A namespace named System sits inside this one, so System here must be written Global.System.
-Imports System.Runtime.CompilerServices
-Imports System.Text
 Imports IniParser
 Imports IniParser.Model
 
@@ -24,8 +22,9 @@ Namespace BiQubic.Suite.FileSystem
         End Function
 
         Private Shared Function Load(ByVal file As String) As IniData
-            If Not IO.File.Exists(file) Then Return New IniDataCaseInsensitive()
-            Return NewParser().ReadFile(file, Encoding.UTF8)
+            Dim parser As FileIniDataParser = NewParser()
+            If Not IO.File.Exists(file) Then Return parser.Parser.Parse("")
+            Return parser.ReadFile(file, Encoding.UTF8)
         End Function
 
         Public Shared Function ReadString(ByVal section As String, ByVal key As String, ByVal [default] As String, ByVal file As String) As String

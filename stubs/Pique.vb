@@ -1,6 +1,5 @@
 ' Stand-in for the Pique exception handler, which can't be had: it shows the error in a dialog
 ' and lets the program go on. It sends no report anywhere, as the report server is not to be had.
-Imports System.Threading
 
 Namespace Pique
     Public Class PiqueExceptionHandler

@@ -1,4 +1,3 @@
-Imports System.Threading
 Imports FileSieve
 Imports FileSieve.Common
 
