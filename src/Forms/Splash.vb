@@ -5,5 +5,16 @@ Namespace Forms
 ''' </summary>
 Public Class Splash
 
+    ''' <summary>
+    ''' No message loop runs while the splash is up, and under Mono Refresh paints only the form's
+    ''' own window, so each label, a window of its own, is painted here as well.
+    ''' </summary>
+    Public Overrides Sub Refresh()
+        MyBase.Refresh()
+        For Each Child As Control In Controls
+            Child.Update()
+        Next
+    End Sub
+
 End Class
 End Namespace
