@@ -99,18 +99,27 @@ Public Class EngineTests
                        main.graMain.Button2.PerformClick()
                    End Sub)
         Program.WaitFor(Function() RuntimeSettings.InterfaceFileProgress > 0)
-        Program.UI(Sub() main.cmdPause.PerformClick())
-        Assert.Equal("Resume", Program.UI(Function() main.cmdPause.Text))
-        Dim held = RuntimeSettings.InterfaceFileProgress
-        Threading.Thread.Sleep(300)
-        Assert.Equal(held, RuntimeSettings.InterfaceFileProgress)
-        Program.UI(Sub() main.cmdProcessingStop.PerformClick())
-        Program.WaitFor(Function() Program.UI(Function() main.txtLog.Text).Contains("Processing complete."))
+        Dim held As Integer
+        Try
+            Program.UI(Sub() main.cmdPause.PerformClick())
+            Assert.Equal("Resume", Program.UI(Function() main.cmdPause.Text))
+            ' The file in hand is finished before the run waits.
+            Threading.Thread.Sleep(200)
+            held = RuntimeSettings.InterfaceFileProgress
+            Threading.Thread.Sleep(300)
+            Assert.Equal(held, RuntimeSettings.InterfaceFileProgress)
+        Finally
+            Program.UI(Sub() main.cmdProcessingStop.PerformClick())
+            Program.WaitFor(Function() Program.UI(Function() main.txtLog.Text).Contains("Processing complete."))
+            ' Stop leaves the button reading "Resume".
+            Program.UI(Sub()
+                           main.cmdPause.Text = "Pause"
+                           Profiles.IO.SelectMethodViaName("Standard A-Z")
+                       End Sub)
+        End Try
         Assert.Contains("Processing stopped by user.", Program.UI(Function() main.txtLog.Text))
         Assert.True(held < 400)
         Assert.Equal(held.ToString, Program.UI(Function() main.labStatistics_FileProgress.Text).Split(" "c)(0))
-        ' Stop leaves the button reading "Resume".
-        Program.UI(Sub() main.cmdPause.Text = "Pause")
     End Sub
 
     <Fact>

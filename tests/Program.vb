@@ -98,6 +98,9 @@ Friend Class Program
            End Sub)
         WaitFor(Function() UI(Function() Main.txtLog.Text).Contains("Processing complete.") OrElse
                            UI(Function() Main.txtLog.Text).Contains("Processing has been aborted."))
-        Return UI(Function() Main.txtLog.Text)
+        Dim log As String = UI(Function() Main.txtLog.Text)
+        ' The start-up method again, so no test sees another's choice.
+        UI(Sub() Profiles.IO.SelectMethodViaName("Standard A-Z"))
+        Return log
     End Function
 End Class

@@ -90,13 +90,17 @@ Namespace Core
 
             If RuntimeSettings.Modifiers.Path = True Then
                 Select Case RuntimeSettings.Modifiers.PathCasing
-                    Case Core.Modifiers.ModifierFlag.LowerCase : Return path.ToLower
-                    Case Core.Modifiers.ModifierFlag.UpperCase : Return path.ToUpper
-                    Case Core.Modifiers.ModifierFlag.RandomCase : Return BiQubic.Suite.Core.String.RandomCase(path)
-                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : Return BiQubic.Suite.Core.String.CapitaliseInitial(path)
-                    Case Core.Modifiers.ModifierFlag.WordCapitalisation : Return BiQubic.Suite.Core.String.CapitaliseWords(path, RuntimeSettings.Modifiers.PathIgnore)
-                    Case Core.Modifiers.ModifierFlag.AlternateCase : Return BiQubic.Suite.Core.String.AlternateCase(path)
+                    Case Core.Modifiers.ModifierFlag.LowerCase : path = path.ToLower
+                    Case Core.Modifiers.ModifierFlag.UpperCase : path = path.ToUpper
+                    Case Core.Modifiers.ModifierFlag.RandomCase : path = BiQubic.Suite.Core.String.RandomCase(path)
+                    Case Core.Modifiers.ModifierFlag.InitialCapitalisation : path = BiQubic.Suite.Core.String.CapitaliseInitial(path)
+                    Case Core.Modifiers.ModifierFlag.WordCapitalisation : path = BiQubic.Suite.Core.String.CapitaliseWords(path, RuntimeSettings.Modifiers.PathIgnore)
+                    Case Core.Modifiers.ModifierFlag.AlternateCase : path = BiQubic.Suite.Core.String.AlternateCase(path)
                 End Select
+
+                ' As for file names, the force lists follow the casing.
+                If RuntimeSettings.Modifiers.PathForceLower.Length > 0 Then path = DoReplace(path, RuntimeSettings.Modifiers.PathForceLower.Split(CChar(";")), False)
+                If RuntimeSettings.Modifiers.PathForceUpper.Length > 0 Then path = DoReplace(path, RuntimeSettings.Modifiers.PathForceUpper.Split(CChar(";")), True)
             End If
 
             Return path

@@ -198,7 +198,7 @@ Public Class Main
             Exit Sub
         End If
 
-        For Each sourceDirectory As ListViewItem In lvwSource.SelectedItems
+        For Each sourceDirectory As ListViewItem In lvwSource.SelectedItems.Cast(Of ListViewItem).ToArray
             sourceDirectory.Remove()
             State.UpdateSources()
             Profiles.IO.Save(cboProfiles.Text)

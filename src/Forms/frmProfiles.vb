@@ -63,7 +63,8 @@ Public Class frmProfiles
 		' When only one item is listed, it can only be the default profile, so there is nothing to
 		' clear.
 		If lvwProfiles.Items.Count > 1 Then
-			For Each oProfile As ListViewItem In lvwProfiles.Items
+			' A copy of the items is walked, as each removal shifts the list.
+			For Each oProfile As ListViewItem In lvwProfiles.Items.Cast(Of ListViewItem).ToArray
 				If oProfile.Text.StartsWith("[") = False Then
 					Try
 						Call IO.File.Delete(oProfile.Tag)

@@ -79,6 +79,7 @@ Class IO
         Core.RuntimeSettings.Modifiers.FilenameIgnore = BiQubic.Suite.FileSystem.INI.ReadString("Modifiers", "Filename Ignore", Core.RuntimeSettings.Modifiers.FilenameIgnore, name)
         Core.RuntimeSettings.Modifiers.FilenameForceLower = BiQubic.Suite.FileSystem.INI.ReadString("Modifiers", "Filename Force Lower", Core.RuntimeSettings.Modifiers.FilenameForceLower, name)
         Core.RuntimeSettings.Modifiers.FilenameForceUpper = BiQubic.Suite.FileSystem.INI.ReadString("Modifiers", "Filename Force Upper", Core.RuntimeSettings.Modifiers.FilenameForceUpper, name)
+        Core.RuntimeSettings.DisplayModifiersInWindow()
 
         ' Codes match those Save writes; any other value leaves the buttons as they are.
         If iCopyMode = 0 Then Common.Forms.Main.optCopyMode_Copy.Checked = True
