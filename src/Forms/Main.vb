@@ -198,7 +198,7 @@ Public Class Main
             Exit Sub
         End If
 
-        For Each sourceDirectory As ListViewItem In lvwSource.SelectedItems.Cast(Of ListViewItem).ToArray
+        For Each sourceDirectory As ListViewItem In lvwSource.SelectedItems
             sourceDirectory.Remove()
             State.UpdateSources()
             Profiles.IO.Save(cboProfiles.Text)
