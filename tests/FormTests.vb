@@ -16,18 +16,9 @@ Public Class FormTests
         If f IsNot Nothing Then Program.UI(Sub() If Not f.IsDisposed Then f.Close())
     End Sub
 
-    ''' <summary>A key's value read from an .ini file's text; Nothing when the file, section or key is missing.</summary>
+    ''' <summary>A key's value in an .ini file, read as the program reads it; Nothing when missing.</summary>
     Friend Shared Function Ini(file As String, section As String, key As String) As String
-        If Not IO.File.Exists(file) Then Return Nothing
-        Dim inSection As Boolean = False
-        For Each line As String In IO.File.ReadAllLines(file).Select(Function(l) l.Trim)
-            If line.StartsWith("[") Then
-                inSection = String.Equals(line, "[" & section & "]", StringComparison.OrdinalIgnoreCase)
-            ElseIf inSection AndAlso line.StartsWith(key & "=", StringComparison.OrdinalIgnoreCase) Then
-                Return line.Substring(key.Length + 1)
-            End If
-        Next
-        Return Nothing
+        Return BiQubic.Suite.FileSystem.INI.ReadString(section, key, Nothing, file)
     End Function
 
     ''' <summary>The current profile's .ini file.</summary>
