@@ -70,9 +70,9 @@ Namespace BiQubic.Suite.FileSystem
     End Class
 
     Public Class General
-        ''' <summary>Opens the address in the system's browser.</summary>
+        ''' <summary>Opens the address in the system's browser, through xdg-open (Mono can't hand an address to an opener itself).</summary>
         Public Shared Sub LaunchBrowser(ByVal url As String)
-            Process.Start(url)
+            Process.Start("xdg-open", url)
         End Sub
     End Class
 

@@ -95,12 +95,12 @@ Public Class FormModifiersTests
     End Sub
 
     <Fact>
-    Public Sub ForcedWordsFollowTheCasingAndTheFilenameBranchLeavesTheExtension()
+    Public Sub ForcedWordsFollowTheCasingAndTheExtensionCasingFollowsTheFilenameBranch()
         Try
             M.Filename = True : M.FilenameCasing = Flag.UpperCase
             M.FilenameForceLower = "rip;Dvd" : M.FilenameForceUpper = "dvd"
             M.Extension = True : M.ExtensionCasing = Flag.UpperCase
-            Assert.Equal(Path.Combine("d", "MY DVD rip.avi"), Core.Modifiers.ProcessItem(Path.Combine("d", "my dvd rip.avi")))
+            Assert.Equal(Path.Combine("d", "MY DVD rip.AVI"), Core.Modifiers.ProcessItem(Path.Combine("d", "my dvd rip.avi")))
             M.Filename = False : M.Extension = False : M.PathCasing = Flag.UpperCase
             Assert.Equal(Path.Combine("d", "my dvd rip.avi"), Core.Modifiers.ProcessItem(Path.Combine("d", "my dvd rip.avi")))
             Assert.Equal("my dir", Core.Modifiers.ProcessDirectoryItem("my dir"))
@@ -134,6 +134,38 @@ Public Class FormModifiersTests
             Program.Run("Standard A-Z", destination, CopyMode.Copy, source)
             Assert.Equal({"A/APPLE.txt"}, Program.Tree(destination))
         Finally
+            ResetModifiers()
+        End Try
+    End Sub
+
+    ' The extension list leaves out Word Capitalisation, so its items don't stand at their flags' values.
+    <Fact>
+    Public Sub ExtensionCasingIsStoredAndShownByTheChosenItem()
+        Dim source = Program.Files(Program.NewFolder("src"), "apple.txt")
+        Dim destination = Program.NewFolder("dest")
+        Dim dialog As Forms.Modifiers = Nothing
+        Dim choose = Sub(casing As Flag)
+                         dialog = FormTests.Open(Of Forms.Modifiers)()
+                         Program.UI(Sub()
+                                        dialog.chkExtension.Checked = True
+                                        dialog.cboExtension.SelectedItem = dialog.cboExtension.Items.Cast(Of Core.Modifiers.ModiferItem).First(Function(i) i.Modifier = casing)
+                                        dialog.graBottom.Button2.PerformClick()
+                                    End Sub)
+                     End Sub
+        Try
+            M.Filename = True : M.FilenameCasing = Flag.UpperCase
+            choose(Flag.AlternateCase)
+            Assert.Equal(Flag.AlternateCase, M.ExtensionCasing)
+            Program.Run("Standard A-Z", destination, CopyMode.Copy, source)
+            Assert.Equal({"A/APPLE.TxT"}, Program.Tree(destination))
+
+            ' The last item: opened again, the dialog shows it.
+            choose(Flag.RandomCase)
+            Assert.Equal(Flag.RandomCase, M.ExtensionCasing)
+            dialog = FormTests.Open(Of Forms.Modifiers)()
+            Assert.Equal(Flag.RandomCase, Program.UI(Function() CType(dialog.cboExtension.SelectedItem, Core.Modifiers.ModiferItem).Modifier))
+        Finally
+            FormTests.Shut(dialog)
             ResetModifiers()
         End Try
     End Sub

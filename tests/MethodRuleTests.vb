@@ -93,13 +93,14 @@ Public Class MethodRuleTests
     <InlineData("Holiday Paris 2009.jpg", 1, 1, "", False, "Holiday")>
     <InlineData("Holiday Paris 2009.jpg", 2, 1, "", False, "Paris")>
     <InlineData("Holiday Paris 2009.jpg", 1, 2, "", False, "Holiday Paris")>
-    <InlineData("Holiday Paris 2009.jpg", 1, 5, "", False, "Holiday")>
+    <InlineData("Holiday Paris 2009.jpg", 2, 5, "", False, "Paris 2009")>
+    <InlineData("The Beatles - Help.mp3", 2, 2, "", False, "Beatles -")>
     <InlineData("Holiday Paris 2009.jpg", 4, 1, "", True, "jpg")>
     <InlineData("(Draft), notes.txt", 1, 1, "()", False, "Draft")>
     <InlineData("one.txt", 2, 1, "", False, "_Misc")>
     <InlineData("....txt", 1, 1, "", False, "_Misc")>
     Public Sub Words_Ranges(name As String, first As Integer, total As Integer, trim As String, includeExtension As Boolean, expected As String)
-        Words.Settings = New WordsSettings With {.FirstWord = first, .TotalWords = total, .TrimCharacters = trim, .IncludeExtension = includeExtension}
+        Words.Settings = New WordsSettings With {.FirstWord = first, .TotalWords = total, .TrimCharacters = trim, .IncludeExtension = includeExtension, .TrimSpaces = False}
         Try
             Assert.Equal(expected, Words.ProcessItem(Item(name)))
         Finally

@@ -14,5 +14,6 @@ Public Class StartupTests
         Assert.Equal(3, Program.UI(Function() main.cboThreadPriority.SelectedIndex))
         Assert.Equal(Threading.ThreadPriority.AboveNormal, Core.RuntimeSettings.ThreadPriority)
         Assert.Equal(New Drawing.Size(720, 320), Program.UI(Function() main.Size))
+        Assert.Equal(New Drawing.Point(40, 30), Program.UI(Function() main.Location))
     End Sub
 End Class

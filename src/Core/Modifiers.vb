@@ -6,8 +6,8 @@ Namespace Core
     Friend Class Modifiers
 
         ''' <summary>
-        ''' These values must match the item order in the casing combo boxes, because
-        ''' RuntimeSettings casts SelectedIndex straight to this enum.
+        ''' These values must match the item order in the path and filename casing combo boxes,
+        ''' because RuntimeSettings casts their SelectedIndex straight to this enum.
         ''' </summary>
         Friend Enum ModifierFlag As Integer
             LowerCase = 0
@@ -19,8 +19,8 @@ Namespace Core
         End Enum
 
         ''' <summary>
-        ''' The result is the full path, not just the name. Only one branch applies: when Filename
-        ''' is on, the method returns before the Extension branch runs.
+        ''' The result is the full path, not just the name. When Filename and Extension are both
+        ''' on, the Extension branch cases the extension of the Filename branch's result.
         ''' </summary>
         Friend Shared Function ProcessItem(ByVal pathAndFilename As String) As String  '   Will return just the filename and extension.
             Dim processedFilename As String
@@ -47,9 +47,9 @@ Namespace Core
                 'Process force upper replacements
                 If RuntimeSettings.Modifiers.FilenameForceUpper.Length > 0 Then processedFilename = DoReplace(processedFilename, RuntimeSettings.Modifiers.FilenameForceUpper.Split(CChar(";")), True)
 
-                ' The extension is reattached exactly as read from the original path, so extension
-                ' casing is not applied in this branch.
-                Return IO.Path.Combine(IO.Path.GetDirectoryName(pathAndFilename), processedFilename) & Utilities.Filename.GetExtension(pathAndFilename)
+                ' The extension is reattached exactly as read from the original path; the Extension
+                ' branch below applies its casing.
+                pathAndFilename = IO.Path.Combine(IO.Path.GetDirectoryName(pathAndFilename), processedFilename) & Utilities.Filename.GetExtension(pathAndFilename)
             End If
 
             If RuntimeSettings.Modifiers.Extension = True Then

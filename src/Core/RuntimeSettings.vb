@@ -87,11 +87,12 @@ Namespace Core
             Modifiers.Filename = modifierForm.chkFilename.Checked
             Modifiers.Extension = modifierForm.chkExtension.Checked
 
-            ' SelectedIndex is cast directly to the flag. With no selection, -1 matches no Case in
-            ' the casing Select blocks, so that casing is left unchanged.
+            ' The path and filename lists hold every flag in order, so SelectedIndex is cast directly
+            ' to the flag. The extension list leaves out Word Capitalisation, so its chosen item
+            ' gives its own flag.
             Modifiers.PathCasing = CType(modifierForm.cboPath.SelectedIndex, Core.Modifiers.ModifierFlag)
             Modifiers.FilenameCasing = CType(modifierForm.cboFilename.SelectedIndex, Core.Modifiers.ModifierFlag)
-            Modifiers.ExtensionCasing = CType(modifierForm.cboExtension.SelectedIndex, Core.Modifiers.ModifierFlag)
+            Modifiers.ExtensionCasing = CType(modifierForm.cboExtension.SelectedItem, Core.Modifiers.ModiferItem).Modifier
 
             Modifiers.PathIgnore = modifierForm.txtPathIgnore.Text
             Modifiers.PathForceLower = modifierForm.txtPathForceLower.Text

@@ -76,6 +76,8 @@ Public Class Main
         Dim w As Integer = INI.ReadInteger("Window Metrics", MyBase.Name & " Width", MyBase.Size.Width, Locations.File.Settings)
         Dim h As Integer = INI.ReadInteger("Window Metrics", MyBase.Name & " Height", MyBase.Size.Height, Locations.File.Settings)
 
+        ' Manual, so the designer's CenterScreen does not move the window from its saved place.
+        MyBase.StartPosition = FormStartPosition.Manual
         MyBase.Location = New Point(x, y)
         MyBase.Size = New Size(w, h)
 

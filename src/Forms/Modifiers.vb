@@ -108,10 +108,12 @@ Public Class Modifiers
         chkExtension.Checked = RuntimeSettings.Modifiers.Extension
 
         ' These indices assume the flags' integer values follow the order items are added in
-        ' PopulateComboBoxes.
+        ' PopulateComboBoxes; the extension list skips one flag, so its item is found by flag.
         cboPath.SelectedIndex = CInt(RuntimeSettings.Modifiers.PathCasing)
         cboFilename.SelectedIndex = CInt(RuntimeSettings.Modifiers.FilenameCasing)
-        cboExtension.SelectedIndex = CInt(RuntimeSettings.Modifiers.ExtensionCasing)
+        For Each item As Core.Modifiers.ModiferItem In cboExtension.Items
+            If item.Modifier = RuntimeSettings.Modifiers.ExtensionCasing Then cboExtension.SelectedItem = item
+        Next
 
         txtPathIgnore.Text = RuntimeSettings.Modifiers.PathIgnore
         txtPathForceLower.Text = RuntimeSettings.Modifiers.PathForceLower

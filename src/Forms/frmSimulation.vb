@@ -114,6 +114,9 @@ Public Class frmSimulation
 #Region " Populate "
 
 	Private Sub PopulateResults()
+		' One layout for each list, not one a row.
+		lvwOld.BeginUpdate()
+		lvwNew.BeginUpdate()
 
 		For Each old As String In RuntimeSettings.SimulationOld
 			Dim item As New ListViewItem(old)
@@ -124,6 +127,9 @@ Public Class frmSimulation
 			Dim item As New ListViewItem(old)
 			lvwNew.Items.Add(item)
 		Next
+
+		lvwOld.EndUpdate()
+		lvwNew.EndUpdate()
 
 	End Sub
 

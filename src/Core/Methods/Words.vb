@@ -37,17 +37,15 @@ Public Class Words
         If Settings._TotalWords = 1 Then
             ReturnLocation = singleWords(Settings._FirstWord - 1)
         Else
-            If Settings._TotalWords - 1 > singleWords.Length - 1 Then PastTotalWords = singleWords.Length - 1
-            If Settings._TotalWords <= singleWords.Length Then
-                ' Each word is prefixed with a space. For example, "a b c d" with FirstWord 1 and
-                ' TotalWords 3 gives " a b c".
-                For i As Integer = Settings._FirstWord - 1 To PastTotalWords - 1
-                    ReturnLocation &= " " & singleWords(i)
-                Next
-            Else
-                ReturnLocation = singleWords(0)
-            End If
-            ReturnLocation = ReturnLocation.Substring(0)
+            ' TotalWords words from FirstWord on, or the words up to the name's end where fewer are
+            ' left: PastTotalWords is the position of the last word used.
+            PastTotalWords = Math.Min(Settings._FirstWord - 1 + Settings._TotalWords, singleWords.Length)
+            ' Each word is prefixed with a space, and the first one is dropped. For example, "a b c
+            ' d" with FirstWord 2 and TotalWords 2 gives "b c".
+            For i As Integer = Settings._FirstWord - 1 To PastTotalWords - 1
+                ReturnLocation &= " " & singleWords(i)
+            Next
+            ReturnLocation = ReturnLocation.Substring(1)
         End If
 
         If Settings._TrimCharacters.Length > 0 Then
