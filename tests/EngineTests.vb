@@ -123,6 +123,23 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub StopPressedWhileFilesAreCountedEndsTheRunBeforeAnyFile()
+        Dim source = Program.Files(Program.NewFolder("src"), "apple.txt", "berry.txt")
+        Dim destination = Program.NewFolder("dest")
+        ' Pressed as the log shows the count starting, while the worker waits on that line.
+        Dim pressStop As EventHandler = Sub() If main.txtLog.Text.EndsWith("Counting files... ") Then main.cmdProcessingStop.PerformClick()
+        Program.UI(Sub() AddHandler main.txtLog.TextChanged, pressStop)
+        Dim log As String
+        Try
+            log = Program.Run("Standard A-Z", destination, CopyMode.Copy, source)
+        Finally
+            Program.UI(Sub() RemoveHandler main.txtLog.TextChanged, pressStop)
+        End Try
+        Assert.Contains("Processing stopped by user.", log)
+        Assert.Empty(Program.Tree(destination))
+    End Sub
+
+    <Fact>
     Public Sub FileSizesShowInKilobytesUpTo10MegabytesThenInMegabytes()
         Dim folder = Program.NewFolder("sizes")
         Dim sized = Function(name As String, length As Long)

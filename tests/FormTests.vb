@@ -16,6 +16,45 @@ Public Class FormTests
         If f IsNot Nothing Then Program.UI(Sub() If Not f.IsDisposed Then f.Close())
     End Sub
 
+    ''' <summary>
+    ''' Clicks the button as a user does and answers each modal window it opens, in turn: types the
+    ''' answer's text (if any) into the window's entry box and presses its named button. Fails, after
+    ''' closing what is still open, when a window is missing or the click does not end.
+    ''' </summary>
+    Friend Shared Sub Answer(button As Button, ParamArray answers() As (Typed As String, Pressed As String))
+        Dim seen As New List(Of Form)(Program.UI(Function() Application.OpenForms.Cast(Of Form).ToArray))
+        Dim click = Program.Main.BeginInvoke(New Action(AddressOf button.PerformClick))
+        Try
+            For Each reply In answers
+                Dim modal As Form = Nothing
+                Program.WaitFor(Function() Program.UI(Function()
+                                                          modal = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso Not seen.Contains(f))
+                                                          Return modal IsNot Nothing
+                                                      End Function), 10)
+                seen.Add(modal)
+                ' Not waited for, as the press may open the next window.
+                Program.Main.BeginInvoke(New Action(Sub()
+                               Dim controls = All(modal)
+                               If reply.Typed IsNot Nothing Then controls.First(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)).Text = reply.Typed
+                               CType(controls.First(Function(c) TypeOf c Is Button AndAlso c.Text.Replace("&", "") = reply.Pressed), Button).PerformClick()
+                           End Sub))
+            Next
+            If Not click.AsyncWaitHandle.WaitOne(10000) Then Throw New TimeoutException("The click did not end: a window is still open.")
+        Finally
+            Program.UI(Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList.ForEach(Sub(f) f.Close()))
+        End Try
+        Program.Main.EndInvoke(click)
+    End Sub
+
+    Private Shared Function All(parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each c As Control In parent.Controls
+            found.Add(c)
+            found.AddRange(All(c))
+        Next
+        Return found
+    End Function
+
     ''' <summary>A key's value in an .ini file, read as the program reads it; Nothing when missing.</summary>
     Friend Shared Function Ini(file As String, section As String, key As String) As String
         Return BiQubic.Suite.FileSystem.INI.ReadString(section, key, Nothing, file)

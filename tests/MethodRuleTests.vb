@@ -64,8 +64,10 @@ Public Class MethodRuleTests
     <InlineData("abc-d.txt", DelimitMode.ReadToDelimiter, False, 1, 2, "_Misc")>
     <InlineData("abc-d.txt", DelimitMode.ReadToDelimiter, False, 1, 4, "abc")>
     <InlineData("a-b.txt", DelimitMode.ReadToDelimiter, False, 1, 10, "_Misc")>
-    Public Sub Delimiter_ModesAndWindows(name As String, mode As DelimitMode, include As Boolean, startFrom As Integer, countTo As Integer, expected As String)
-        Delimiter.Settings = New DelimiterSettings With {.Mode = mode, .IncludeDelimiter = include, .StartFrom = startFrom, .CountTo = countTo}
+    <InlineData("ab--cd.txt", DelimitMode.ReadToDelimiter, True, 1, 0, "ab--", "--")>
+    <InlineData("ab--cd.txt", DelimitMode.ReadFromDelimiter, False, 1, 0, "cd", "--")>
+    Public Sub Delimiter_ModesAndWindows(name As String, mode As DelimitMode, include As Boolean, startFrom As Integer, countTo As Integer, expected As String, Optional delimit As String = "-")
+        Delimiter.Settings = New DelimiterSettings With {.Mode = mode, .IncludeDelimiter = include, .StartFrom = startFrom, .CountTo = countTo, .DelimitString = delimit}
         Try
             Assert.Equal(expected, Delimiter.ProcessItem(Item(name)))
         Finally

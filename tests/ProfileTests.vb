@@ -110,6 +110,71 @@ Public Class ProfileTests
         End Try
     End Sub
 
+    ''' <summary>The profiles manager, with the named profiles written (each file holding its own name) and the first selected.</summary>
+    Private Shared Function Manager(ParamArray names() As String) As Forms.frmProfiles
+        Program.UI(Sub() Profiles.IO.Save(DefaultProfile))
+        For Each name In names
+            File.WriteAllLines(Path.Combine(Common.Locations.Path.Profiles, name & ".ini"), {"[Sources]", "Total=0", "; " & name})
+        Next
+        Dim dialog = FormTests.Open(Of Forms.frmProfiles)()
+        Program.UI(Sub() dialog.lvwProfiles.Items.Cast(Of ListViewItem).First(Function(i) i.Text = names(0)).Selected = True)
+        Return dialog
+    End Function
+
+    Private Shared Function ListedIn(dialog As Forms.frmProfiles) As String()
+        Return Program.UI(Function() dialog.lvwProfiles.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray)
+    End Function
+
+    ''' <summary>Closes the manager and deletes every profile but the default.</summary>
+    Private Shared Sub CloseManager(dialog As Forms.frmProfiles)
+        FormTests.Shut(dialog)
+        For Each file In Directory.GetFiles(Common.Locations.Path.Profiles).Where(Function(f) Not Path.GetFileName(f).StartsWith("["))
+            IO.File.Delete(file)
+        Next
+        BackToDefault()
+    End Sub
+
+    <Fact>
+    Public Sub ProfilesManagerImportsAProfileAndOneFromItsOwnFolderStaysWhole()
+        Dim dialog = Manager("Home")
+        Dim home = Path.Combine(Common.Locations.Path.Profiles, "Home.ini")
+        Dim trip = Path.Combine(Program.NewFolder("import"), "Trip.ini")
+        File.WriteAllLines(trip, {"[Sources]", "Total=0"})
+        Try
+            FormTests.Answer(dialog.cmdImportProfile, (trip, "Open"))
+            Assert.Equal({DefaultProfile, "Home", "Trip"}, ListedIn(dialog))
+            FormTests.Answer(dialog.cmdImportProfile, (home, "Open"), (Nothing, "Yes"))
+            Assert.Equal({"[Sources]", "Total=0", "; Home"}, File.ReadAllLines(home))
+        Finally
+            CloseManager(dialog)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProfilesManagerExportsOverAFileTheUserAgreesToReplace()
+        Dim dialog = Manager("Work")
+        Dim backup = Path.Combine(Program.NewFolder("export"), "Backup.ini")
+        File.WriteAllText(backup, "old")
+        Try
+            FormTests.Answer(dialog.cmdExportProfile, (backup, "Save"), (Nothing, "OK"))
+            Assert.Equal({"[Sources]", "Total=0", "; Work"}, File.ReadAllLines(backup))
+        Finally
+            CloseManager(dialog)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProfilesManagerRenamesAProfileToTheValidPartOfTheName()
+        Dim dialog = Manager("Work")
+        Try
+            FormTests.Answer(dialog.cmdRenameProfile, ("[Ho/me]", "OK"))
+            Assert.Equal({DefaultProfile, "Home"}, ListedIn(dialog))
+            Assert.Equal({"[Sources]", "Total=0", "; Work"}, File.ReadAllLines(Path.Combine(Common.Locations.Path.Profiles, "Home.ini")))
+        Finally
+            CloseManager(dialog)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProfilesManagerClearDeletesEveryProfileButTheDefault()
         Dim dialog As Forms.frmProfiles = Nothing
@@ -123,11 +188,7 @@ Public Class ProfileTests
             Assert.Equal({DefaultProfile}, Program.UI(Function() dialog.lvwProfiles.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray))
             Assert.Equal({DefaultProfile & ".ini"}, Directory.GetFiles(Common.Locations.Path.Profiles).Select(Function(f) Path.GetFileName(f)))
         Finally
-            FormTests.Shut(dialog)
-            For Each file In Directory.GetFiles(Common.Locations.Path.Profiles).Where(Function(f) Not Path.GetFileName(f).StartsWith("["))
-                IO.File.Delete(file)
-            Next
-            BackToDefault()
+            CloseManager(dialog)
         End Try
     End Sub
 End Class

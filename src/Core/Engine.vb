@@ -95,6 +95,10 @@ Class Engine
 		If ExceptionMessage.Length = 0 Then
 			Logging.WriteLine("done. Priority of thread is " & ProcessorThread.Priority.ToString & ".")
 
+			' Reset before the thread starts, so a Stop or Pause pressed while files are counted holds.
+			StopProcessing = False
+			PauseThread = False
+
 			' The statistics timer starts before the thread so the first files are already
 			' reported.
 			Common.Forms.Main.tmrStatistics.Enabled = True
@@ -119,7 +123,7 @@ Class Engine
 		If ProcessorThread Is Nothing Then
 			Return False
 		Else
-			If Not ProcessorThread Is Nothing Then
+			If ProcessorThread Is Nothing Then
 				Return False
 			Else
 				Return (ProcessorThread.ThreadState And System.Threading.ThreadState.Suspended) = System.Threading.ThreadState.Suspended
@@ -158,9 +162,6 @@ Class Engine
 		Logging.WriteLine(RuntimeSettings.InterfaceProcessedMaximum & ".")
 
 		'Initialise settings
-
-		StopProcessing = False
-		PauseThread = False
 
 		RuntimeSettings.InterfaceCurrentFile = CStr(0)
 		RuntimeSettings.InterfaceProgressValue = 0

@@ -95,10 +95,12 @@ Public Class Main
     End Sub
 
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
-        INI.Write("Window Metrics", MyBase.Name & " X", MyBase.Location.X, Locations.File.Settings)
-        INI.Write("Window Metrics", MyBase.Name & " Y", MyBase.Location.Y, Locations.File.Settings)
-        INI.Write("Window Metrics", MyBase.Name & " Width", MyBase.Size.Width, Locations.File.Settings)
-        INI.Write("Window Metrics", MyBase.Name & " Height", MyBase.Size.Height, Locations.File.Settings)
+        ' A minimised window's own bounds are not where it shows again, so its normal ones are saved.
+        Dim normalBounds As Rectangle = If(MyBase.WindowState = FormWindowState.Minimized, MyBase.RestoreBounds, MyBase.Bounds)
+        INI.Write("Window Metrics", MyBase.Name & " X", normalBounds.X, Locations.File.Settings)
+        INI.Write("Window Metrics", MyBase.Name & " Y", normalBounds.Y, Locations.File.Settings)
+        INI.Write("Window Metrics", MyBase.Name & " Width", normalBounds.Width, Locations.File.Settings)
+        INI.Write("Window Metrics", MyBase.Name & " Height", normalBounds.Height, Locations.File.Settings)
         ' The active profile is saved under the name shown in the combo on every close.
         Profiles.IO.Save(cboProfiles.Text)
     End Sub
@@ -460,9 +462,8 @@ Public Class Main
         ' Elapsed time is measured again after the labels are updated, so it can differ slightly
         ' from the value used for the estimate.
         totalDuration = Date.Now.Subtract(RuntimeSettings.InterfaceStartTime)
-        ' The first eight characters of the TimeSpan text are the hh:mm:ss part, so any fractional
-        ' seconds are dropped.
-        ThreadSafeCallBacks.labStatistics_Elapsed_Text(totalDuration.ToString.Substring(0, 8))
+        ' Shown as hh:mm:ss, with whole hours past a day, so any fractional seconds are dropped.
+        ThreadSafeCallBacks.labStatistics_Elapsed_Text(String.Format("{0:00}:{1:mm\:ss}", Int(totalDuration.TotalHours), totalDuration))
         ' The title carries the percent while processing. cmdBack restores the plain title saved
         ' at load.
         ThreadSafeCallBacks.MainWindowTitle("[" & progressPercent.ToString & "%] " & Settings.Information.MainWindowTitleBar)

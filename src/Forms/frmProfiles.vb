@@ -89,13 +89,14 @@ Public Class frmProfiles
 
 		If lvwProfiles.SelectedItems.Count > 0 Then
 			If lvwProfiles.SelectedItems(0).Text.StartsWith("[") = False Then
-				Dim strProfileName As String = InputBox("Please enter a new name for the selected profile.", "Rename Profile", lvwProfiles.SelectedItems(0).Text)
+				' Validated and stripped of square brackets as a new profile's name is.
+				Dim strProfileName As String = BiQubic.Suite.FileSystem.File.General.ValidateFileName(InputBox("Please enter a new name for the selected profile.", "Rename Profile", lvwProfiles.SelectedItems(0).Text)).Replace("[", "").Replace("]", "")
 				' An empty string here means the user cancelled or cleared the name.
 				If strProfileName.Length > 0 Then
 
-					' ChangeExtension appends ".ini", so "Work" becomes "Work.ini" in the profiles
-					' folder.
-					BiQubic.Suite.FileSystem.File.General.Move(lvwProfiles.SelectedItems(0).Tag, IO.Path.Combine(FileSieve.Common.Locations.Path.Profiles, IO.Path.ChangeExtension(strProfileName, "ini")))
+					' ".ini" is appended, so "Work" becomes "Work.ini" and "Work.Old" "Work.Old.ini" in
+					' the profiles folder.
+					BiQubic.Suite.FileSystem.File.General.Move(lvwProfiles.SelectedItems(0).Tag, IO.Path.Combine(FileSieve.Common.Locations.Path.Profiles, strProfileName & ".ini"))
 					Call ScanProfiles()
 				End If
 			Else
@@ -119,13 +120,12 @@ Public Class frmProfiles
 				If MessageBox.Show("The selected profile already exists in your profile list. Overwrite it?", "Import Profile", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
 					Exit Sub
 				End If
-				' File.Copy below is called without overwrite and throws if the target exists, so
-				' the old copy is deleted first.
-				Call IO.File.Delete(strProfilePath)
 			End If
 
 			Try
-				Call IO.File.Copy(dlgOpen.FileName, strProfilePath)
+				' The old copy is overwritten; a file picked in the profiles folder itself is already
+				' in place.
+				If IO.Path.GetFullPath(dlgOpen.FileName) <> IO.Path.GetFullPath(strProfilePath) Then Call IO.File.Copy(dlgOpen.FileName, strProfilePath, True)
 				Call ScanProfiles()
 			Catch ex As Exception
 				MessageBox.Show("Error copying file: " & ex.Message, "Import Profile", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -142,10 +142,12 @@ Public Class frmProfiles
 			dlgSave.FileName = lvwProfiles.SelectedItems(0).Text
 			If dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
 				Dim strProfilePath As String = lvwProfiles.SelectedItems(0).Tag
+				Dim strExportPath As String = IO.Path.ChangeExtension(dlgSave.FileName, "ini")
 
 				Try
-					' The extension is forced, so "Backup.txt" is written as "Backup.ini".
-					Call IO.File.Copy(strProfilePath, IO.Path.ChangeExtension(dlgSave.FileName, "ini"))
+					' The extension is forced, so "Backup.txt" is written as "Backup.ini". The dialog
+					' asked before an existing file is overwritten; a profile's own file is left as it is.
+					If IO.Path.GetFullPath(strExportPath) <> IO.Path.GetFullPath(strProfilePath) Then Call IO.File.Copy(strProfilePath, strExportPath, True)
 				Catch ex As Exception
 					MessageBox.Show("Error exporting profile: " & ex.Message, "Export Profile", MessageBoxButtons.OK, MessageBoxIcon.Error)
 				End Try
@@ -195,7 +197,7 @@ Public Class frmProfiles
 			Exit Sub
 		End If
 
-		Dim strProfilePath As String = IO.Path.Combine(FileSieve.Common.Locations.Path.Profiles, IO.Path.ChangeExtension(Name, "ini"))
+		Dim strProfilePath As String = IO.Path.Combine(FileSieve.Common.Locations.Path.Profiles, Name & ".ini")
 		If BiQubic.Suite.FileSystem.File.General.Exists(strProfilePath) Then
 			MessageBox.Show("The " & Name.ToUpper & " profile already exists.", "Add New Profile", MessageBoxButtons.OK, MessageBoxIcon.Information)
 			Exit Sub

@@ -33,16 +33,16 @@ Namespace Core.Methods
                         ' wins. Zero-length files never qualify; if every match is empty, sBiggest
                         ' stays "" and the item is kept.
                         If .Length > SizeBiggest Then
-                            sBiggest = IO.Path.GetFileName(sFile)
+                            sBiggest = sFile
                             SizeBiggest = .Length
                         End If
                     End With
                 Next
                 If sBiggest.Length > 0 Then
-                    ' Only file names are compared, not paths. A same-named file in another
-                    ' subfolder of the largest one's tree also matches.
-                    If pItem.File = sBiggest Then
-                        pItem.DestinationFilename = IO.Path.Combine(pItem.DestinationRoot, sBiggest)
+                    ' Paths are compared, so a same-named file in another subfolder of the
+                    ' largest one's tree does not match.
+                    If IO.Path.Combine(pItem.Path, pItem.File) = sBiggest Then
+                        pItem.DestinationFilename = IO.Path.Combine(pItem.DestinationRoot, pItem.File)
                     Else
                         Return Nothing
                     End If

@@ -48,16 +48,15 @@ Namespace Core.Methods
                 Return Settings.CatchAllDirectory
             End Try
             If iDelimiterAt = -1 Then Return Settings.CatchAllDirectory
-            ' Moves the cut point past a single-character delimiter to include or exclude it. For
-            ' "ab-cd": ReadToDelimiter gives "ab" or "ab-", and ReadFromDelimiter gives "cd" or
-            ' "-cd".
+            ' Moves the cut point past the delimiter to include or exclude it. For "ab-cd":
+            ' ReadToDelimiter gives "ab" or "ab-", and ReadFromDelimiter gives "cd" or "-cd".
             If Not Settings.IncludeDelimiter Then
                 If Settings.Mode = DelimiterSettings.DelimitMode.ReadFromDelimiter AndAlso iDelimiterAt < processedString.Length Then
-                    iDelimiterAt += 1
+                    iDelimiterAt += Settings.DelimitString.Length
                 End If
             Else
                 If Settings.Mode = DelimiterSettings.DelimitMode.ReadToDelimiter AndAlso iDelimiterAt < processedString.Length Then
-                    iDelimiterAt += 1
+                    iDelimiterAt += Settings.DelimitString.Length
                 End If
             End If
             Select Case Settings.Mode
@@ -68,9 +67,9 @@ Namespace Core.Methods
             End Select
 
             ' An empty result goes to CatchAllDirectory, for example a leading delimiter in
-            ' ReadToDelimiter mode. This check runs before trimming.
-            If processedDir.Length = 0 Then processedDir = Settings.CatchAllDirectory
+            ' ReadToDelimiter mode. This check runs after trimming.
             If Settings.TrimSpaces Then processedDir = processedDir.Trim
+            If processedDir.Length = 0 Then processedDir = Settings.CatchAllDirectory
             Return processedDir
         End Function
 

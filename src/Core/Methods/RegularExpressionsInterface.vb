@@ -28,10 +28,10 @@ Public Class RegularExpressions
     Public Shared Function ProcessItem(ByRef pItem As ProcessItem) As String
         Dim ReturnLocation As String = ""
 
-        ' Every match in the file name is replaced, and a name with no match is returned
-        ' unchanged. An invalid pattern throws ArgumentException, and a Nothing pattern throws
-        ' ArgumentNullException.
-        ReturnLocation = Regex.Replace(pItem.File, Settings._RegExMatch, "\1")
+        ' Every match in the file name is replaced by its first captured group, and a name with
+        ' no match is returned unchanged. An invalid pattern throws ArgumentException, and a
+        ' Nothing pattern throws ArgumentNullException.
+        ReturnLocation = Regex.Replace(pItem.File, Settings._RegExMatch, "$1")
         If ReturnLocation.Length = 0 Then
             ' The catch-all value may itself be empty, because its setter stores any value as
             ' given.

@@ -37,16 +37,15 @@ Public Class Smallest
                 ' The comparison is strictly smaller, so the first of several equal-sized files
                 ' wins. A zero-length file can be chosen.
                 If fInfo.Length < SmallestSize Then
-                    SmallestFile = Path.GetFileName(file)
+                    SmallestFile = file
                     SmallestSize = CType(fInfo.Length, Integer)
                 End If
                 fInfo = Nothing
             Next
             If SmallestFile.Length > 0 Then
-                ' Only file names are compared, so a same-named file in a subdirectory also
-                ' counts.
-                If pItem.File = SmallestFile Then
-                    pItem.DestinationFilename = Path.Combine(pItem.DestinationRoot, SmallestFile)
+                ' Paths are compared, so a same-named file in a subdirectory does not count.
+                If Path.Combine(pItem.Path, pItem.File) = SmallestFile Then
+                    pItem.DestinationFilename = Path.Combine(pItem.DestinationRoot, pItem.File)
                 Else
                     Return Nothing
                 End If

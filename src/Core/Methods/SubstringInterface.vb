@@ -57,8 +57,9 @@ Public Class Substring
             pLength = workingString.Length
         End If
 
-        ' An empty name gives an empty result.
+        ' An empty name gives an empty result, which goes to CatchAllDirectory.
         ReturnLocation = workingString.Substring(pStart, pLength)
+        If ReturnLocation.Length = 0 Then ReturnLocation = Settings._CatchAllDirectory
         ' DestinationRoot is extended with the substring, with no separator added, and the
         ' substring is also returned.
         pItem.DestinationRoot &= ReturnLocation
