@@ -145,9 +145,9 @@ Public Class frmProfiles
 				Dim strExportPath As String = IO.Path.ChangeExtension(dlgSave.FileName, "ini")
 
 				Try
-					' The extension is forced, so "Backup.txt" is written as "Backup.ini". The dialog
-					' asked before an existing file is overwritten; a profile's own file is left as it is.
-					If IO.Path.GetFullPath(strExportPath) <> IO.Path.GetFullPath(strProfilePath) Then Call IO.File.Copy(strProfilePath, strExportPath, True)
+					' The extension is forced, so "Backup.txt" is written as "Backup.ini". Only the file
+					' the dialog asked about is overwritten; a profile's own file is left as it is.
+					If IO.Path.GetFullPath(strExportPath) <> IO.Path.GetFullPath(strProfilePath) Then Call IO.File.Copy(strProfilePath, strExportPath, strExportPath = dlgSave.FileName)
 				Catch ex As Exception
 					MessageBox.Show("Error exporting profile: " & ex.Message, "Export Profile", MessageBoxButtons.OK, MessageBoxIcon.Error)
 				End Try
