@@ -91,22 +91,14 @@ Public Class ProfileTests
     <Fact>
     Public Sub ProfilesManagerListsTheProfileFilesAndClosingReloadsTheMainList()
         Dim main = Program.Main
-        Dim files = {"Home", "Work"}.Select(Function(n) Path.Combine(Common.Locations.Path.Profiles, n & ".ini")).ToArray
-        Dim dialog As Forms.frmProfiles = Nothing
+        Dim dialog = Manager("Home", "Work")
         Try
-            Program.UI(Sub() Profiles.IO.Save(DefaultProfile))
-            For Each file In files
-                IO.File.WriteAllLines(file, {"[Sources]", "Total=0"})
-            Next
-            dialog = FormTests.Open(Of Forms.frmProfiles)()
-            Assert.Equal({DefaultProfile, "Home", "Work"}, Program.UI(Function() dialog.lvwProfiles.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray))
+            Assert.Equal({DefaultProfile, "Home", "Work"}, ListedIn(dialog))
             Assert.Equal({DefaultProfile}, Program.UI(Function() main.cboProfiles.Items.Cast(Of String).ToArray))
             FormTests.Shut(dialog)
             Assert.Equal({DefaultProfile, "Home", "Work"}, Program.UI(Function() main.cboProfiles.Items.Cast(Of String).OrderBy(Function(t) t).ToArray))
         Finally
-            FormTests.Shut(dialog)
-            Array.ForEach(files, AddressOf File.Delete)
-            BackToDefault()
+            CloseManager(dialog)
         End Try
     End Sub
 
@@ -177,15 +169,10 @@ Public Class ProfileTests
 
     <Fact>
     Public Sub ProfilesManagerClearDeletesEveryProfileButTheDefault()
-        Dim dialog As Forms.frmProfiles = Nothing
+        Dim dialog = Manager("Home", "Work", "Car", "Trip")
         Try
-            Program.UI(Sub() Profiles.IO.Save(DefaultProfile))
-            For Each name In {"Home", "Work", "Car", "Trip"}
-                File.WriteAllLines(Path.Combine(Common.Locations.Path.Profiles, name & ".ini"), {"[Sources]", "Total=0"})
-            Next
-            dialog = FormTests.Open(Of Forms.frmProfiles)()
             Program.UI(Sub() dialog.cmdClearProfiles.PerformClick())
-            Assert.Equal({DefaultProfile}, Program.UI(Function() dialog.lvwProfiles.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray))
+            Assert.Equal({DefaultProfile}, ListedIn(dialog))
             Assert.Equal({DefaultProfile & ".ini"}, Directory.GetFiles(Common.Locations.Path.Profiles).Select(Function(f) Path.GetFileName(f)))
         Finally
             CloseManager(dialog)
