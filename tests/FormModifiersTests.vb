@@ -148,7 +148,7 @@ Public Class FormModifiersTests
                          dialog = FormTests.Open(Of Forms.Modifiers)()
                          Program.UI(Sub()
                                         dialog.chkExtension.Checked = True
-                                        dialog.cboExtension.SelectedItem = dialog.cboExtension.Items.Cast(Of Core.Modifiers.ModiferItem).First(Function(i) i.Modifier = casing)
+                                        dialog.cboExtension.SelectedItem = dialog.cboExtension.Items.Cast(Of Core.Modifiers.ModifierItem).First(Function(i) i.Modifier = casing)
                                         dialog.graBottom.Button2.PerformClick()
                                     End Sub)
                      End Sub
@@ -163,7 +163,7 @@ Public Class FormModifiersTests
             choose(Flag.RandomCase)
             Assert.Equal(Flag.RandomCase, M.ExtensionCasing)
             dialog = FormTests.Open(Of Forms.Modifiers)()
-            Assert.Equal(Flag.RandomCase, Program.UI(Function() CType(dialog.cboExtension.SelectedItem, Core.Modifiers.ModiferItem).Modifier))
+            Assert.Equal(Flag.RandomCase, Program.UI(Function() CType(dialog.cboExtension.SelectedItem, Core.Modifiers.ModifierItem).Modifier))
         Finally
             FormTests.Shut(dialog)
             ResetModifiers()

@@ -153,7 +153,7 @@ Namespace Core
         ''' Pairs display text with a casing flag. ToString returns Text, so list controls show the
         ''' text. It defaults to Word Capitalisation.
         ''' </summary>
-        Friend Class ModiferItem
+        Friend Class ModifierItem
             Friend Text As String = "Word Capitalisation"
             Friend Modifier As ModifierFlag = Core.Modifiers.ModifierFlag.WordCapitalisation
             Public Sub New()

@@ -92,7 +92,7 @@ Namespace Core
             ' gives its own flag.
             Modifiers.PathCasing = CType(modifierForm.cboPath.SelectedIndex, Core.Modifiers.ModifierFlag)
             Modifiers.FilenameCasing = CType(modifierForm.cboFilename.SelectedIndex, Core.Modifiers.ModifierFlag)
-            Modifiers.ExtensionCasing = CType(modifierForm.cboExtension.SelectedItem, Core.Modifiers.ModiferItem).Modifier
+            Modifiers.ExtensionCasing = CType(modifierForm.cboExtension.SelectedItem, Core.Modifiers.ModifierItem).Modifier
 
             Modifiers.PathIgnore = modifierForm.txtPathIgnore.Text
             Modifiers.PathForceLower = modifierForm.txtPathForceLower.Text

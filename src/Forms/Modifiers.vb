@@ -8,7 +8,7 @@ Public Class Modifiers
     ''' empty list throws.
     ''' </summary>
     Private Sub Modifiers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Apply window gradinet
+        ' Apply window gradient
         GUI.Layout.SetGradient(graBottom)
         ' The notice starts in the panel's colour so it blends in until a part with word lists is
         ' enabled.
@@ -61,7 +61,7 @@ Public Class Modifiers
 
 #End Region
 
-#Region " Modifer Methods "
+#Region " Modifier Methods "
 
     Private Sub PopulateComboBoxes()
         AddModifier("lower case", Core.Modifiers.ModifierFlag.LowerCase)
@@ -79,7 +79,7 @@ Public Class Modifiers
     End Sub
 
     Private Sub AddModifier(ByVal text As String, ByVal modifier As Core.Modifiers.ModifierFlag)
-        Dim _modifier As New Core.Modifiers.ModiferItem(text, modifier)
+        Dim _modifier As New Core.Modifiers.ModifierItem(text, modifier)
         cboPath.Items.Add(_modifier)
         cboFilename.Items.Add(_modifier)
 
@@ -111,7 +111,7 @@ Public Class Modifiers
         ' PopulateComboBoxes; the extension list skips one flag, so its item is found by flag.
         cboPath.SelectedIndex = CInt(RuntimeSettings.Modifiers.PathCasing)
         cboFilename.SelectedIndex = CInt(RuntimeSettings.Modifiers.FilenameCasing)
-        For Each item As Core.Modifiers.ModiferItem In cboExtension.Items
+        For Each item As Core.Modifiers.ModifierItem In cboExtension.Items
             If item.Modifier = RuntimeSettings.Modifiers.ExtensionCasing Then cboExtension.SelectedItem = item
         Next
 

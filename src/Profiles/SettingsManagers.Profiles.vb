@@ -6,7 +6,7 @@ Namespace Profiles
 Class IO
 
     ' Properties
-#Region " Propeties "
+#Region " Properties "
     ''' <summary>
     ''' True only between the start and end of Load.
     ''' </summary>
