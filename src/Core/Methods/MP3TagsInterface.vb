@@ -108,14 +108,14 @@ Public Class MP3TagsSettings
         'Load settings from Settings\method.xml into MP3Tags.Settings
         Dim MethodSettingsFile As String = Path.Combine(Locations.Path.MethodSettings, Name & ".xml")
         If Not File.Exists(MethodSettingsFile) Then Exit Sub
-        Dim MySettingsWriter As XmlTextReader = New XmlTextReader(MethodSettingsFile)
+        Dim MySettingsReader As XmlTextReader = New XmlTextReader(MethodSettingsFile)
         Dim MySerializer As XmlSerializer = New XmlSerializer(GetType(MP3TagsSettings))
 
         Try
-            MP3Tags.Settings = CType(MySerializer.Deserialize(MySettingsWriter), MP3TagsSettings)
+            MP3Tags.Settings = CType(MySerializer.Deserialize(MySettingsReader), MP3TagsSettings)
         Catch ex As Exception
         Finally
-            MySettingsWriter.Close()
+            MySettingsReader.Close()
         End Try
     End Sub
 

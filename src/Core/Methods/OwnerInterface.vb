@@ -71,14 +71,14 @@ Public Class OwnerSettings
         'Load settings from Settings\method.xml into Owner.Settings
         Dim MethodSettingsFile As String = Path.Combine(Locations.Path.MethodSettings, Name & ".xml")
         If Not File.Exists(MethodSettingsFile) Then Exit Sub
-        Dim MySettingsWriter As XmlTextReader = New XmlTextReader(MethodSettingsFile)
+        Dim MySettingsReader As XmlTextReader = New XmlTextReader(MethodSettingsFile)
         Dim MySerializer As XmlSerializer = New XmlSerializer(GetType(OwnerSettings))
 
         Try
-            Owner.Settings = CType(MySerializer.Deserialize(MySettingsWriter), OwnerSettings)
+            Owner.Settings = CType(MySerializer.Deserialize(MySettingsReader), OwnerSettings)
         Catch ex As Exception
         Finally
-            MySettingsWriter.Close()
+            MySettingsReader.Close()
         End Try
     End Sub
 

@@ -121,15 +121,15 @@ Public Class ParentRenameSettings
         'Load settings from Settings\method.xml into ParentRename.Settings
         Dim MethodSettingsFile As String = Path.Combine(Locations.Path.MethodSettings, Name & ".xml")
         If Not File.Exists(MethodSettingsFile) Then Exit Sub
-        Dim MySettingsWriter As XmlTextReader = New XmlTextReader(MethodSettingsFile)
+        Dim MySettingsReader As XmlTextReader = New XmlTextReader(MethodSettingsFile)
         Dim MySerializer As XmlSerializer = New XmlSerializer(GetType(ParentRenameSettings))
 
         Try
-            ParentRename.Settings = CType(MySerializer.Deserialize(MySettingsWriter), ParentRenameSettings)
+            ParentRename.Settings = CType(MySerializer.Deserialize(MySettingsReader), ParentRenameSettings)
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            MySettingsWriter.Close()
+            MySettingsReader.Close()
         End Try
     End Sub
 

@@ -98,14 +98,14 @@ Public Class RegularExpressionsSettings
         'Load settings from Settings\method.xml into RegularExpressions.Settings
         Dim MethodSettingsFile As String = Path.Combine(Locations.Path.MethodSettings, Name & ".xml")
         If Not File.Exists(MethodSettingsFile) Then Exit Sub
-        Dim MySettingsWriter As XmlTextReader = New XmlTextReader(MethodSettingsFile)
+        Dim MySettingsReader As XmlTextReader = New XmlTextReader(MethodSettingsFile)
         Dim MySerializer As XmlSerializer = New XmlSerializer(GetType(RegularExpressionsSettings))
 
         Try
-            RegularExpressions.Settings = CType(MySerializer.Deserialize(MySettingsWriter), RegularExpressionsSettings)
+            RegularExpressions.Settings = CType(MySerializer.Deserialize(MySettingsReader), RegularExpressionsSettings)
         Catch ex As Exception
         Finally
-            MySettingsWriter.Close()
+            MySettingsReader.Close()
         End Try
     End Sub
 

@@ -88,14 +88,14 @@ Public Class SmallestSettings
         'Load settings from Settings\method.xml into Smallest.Settings
         Dim MethodSettingsFile As String = Path.Combine(Locations.Path.MethodSettings, Name & ".xml")
         If Not File.Exists(MethodSettingsFile) Then Exit Sub
-        Dim MySettingsWriter As XmlTextReader = New XmlTextReader(MethodSettingsFile)
+        Dim MySettingsReader As XmlTextReader = New XmlTextReader(MethodSettingsFile)
         Dim MySerializer As XmlSerializer = New XmlSerializer(GetType(SmallestSettings))
 
         Try
-            Smallest.Settings = CType(MySerializer.Deserialize(MySettingsWriter), SmallestSettings)
+            Smallest.Settings = CType(MySerializer.Deserialize(MySettingsReader), SmallestSettings)
         Catch ex As Exception
         Finally
-            MySettingsWriter.Close()
+            MySettingsReader.Close()
         End Try
     End Sub
 

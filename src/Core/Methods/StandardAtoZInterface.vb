@@ -99,14 +99,14 @@ Public Class StandardAtoZSettings
         'Load settings from Settings\method.xml into StandardAtoZ.Settings
         Dim MethodSettingsFile As String = Path.Combine(Locations.Path.MethodSettings, Name & ".xml")
         If Not File.Exists(MethodSettingsFile) Then Exit Sub
-        Dim MySettingsWriter As XmlTextReader = New XmlTextReader(MethodSettingsFile)
+        Dim MySettingsReader As XmlTextReader = New XmlTextReader(MethodSettingsFile)
         Dim MySerializer As XmlSerializer = New XmlSerializer(GetType(StandardAtoZSettings))
 
         Try
-            StandardAtoZ.Settings = CType(MySerializer.Deserialize(MySettingsWriter), StandardAtoZSettings)
+            StandardAtoZ.Settings = CType(MySerializer.Deserialize(MySettingsReader), StandardAtoZSettings)
         Catch ex As Exception
         Finally
-            MySettingsWriter.Close()
+            MySettingsReader.Close()
         End Try
     End Sub
 

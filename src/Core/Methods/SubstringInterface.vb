@@ -150,14 +150,14 @@ Public Class SubstringSettings
         'Load settings from Settings\method.xml into Substring.Settings
         Dim MethodSettingsFile As String = Path.Combine(Locations.Path.MethodSettings, Name & ".xml")
         If Not File.Exists(MethodSettingsFile) Then Exit Sub
-        Dim MySettingsWriter As XmlTextReader = New XmlTextReader(MethodSettingsFile)
+        Dim MySettingsReader As XmlTextReader = New XmlTextReader(MethodSettingsFile)
         Dim MySerializer As XmlSerializer = New XmlSerializer(GetType(SubstringSettings))
 
         Try
-            Substring.Settings = CType(MySerializer.Deserialize(MySettingsWriter), SubstringSettings)
+            Substring.Settings = CType(MySerializer.Deserialize(MySettingsReader), SubstringSettings)
         Catch ex As Exception
         Finally
-            MySettingsWriter.Close()
+            MySettingsReader.Close()
         End Try
     End Sub
 
