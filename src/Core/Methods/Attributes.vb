@@ -249,7 +249,7 @@ Namespace Core.Methods
             xWriter.Formatting = Formatting.Indented
             xWriter.Indentation = 1
             ' Indents with one tab character per nesting level.
-            xWriter.IndentChar = Chr(9)
+            xWriter.IndentChar = ControlChars.Tab
             Try
                 xSerial.Serialize(xWriter, Me)
             Catch ex As Exception

@@ -96,7 +96,7 @@ Namespace Core.Methods
             Dim xSerial As New XmlSerializer(GetType(BiggestSettings))
             xWriter.Formatting = Formatting.Indented
             xWriter.Indentation = 1
-            xWriter.IndentChar = Chr(9)
+            xWriter.IndentChar = ControlChars.Tab
             Try
                 xSerial.Serialize(xWriter, Me)
             Catch ex As Exception

@@ -66,7 +66,7 @@ Namespace Core.Methods
             Dim xSerial As New XmlSerializer(GetType(ConsolidateSettings))
             xWriter.Formatting = Formatting.Indented
             xWriter.Indentation = 1
-            xWriter.IndentChar = Chr(9)
+            xWriter.IndentChar = ControlChars.Tab
             Try
                 xSerial.Serialize(xWriter, Me)
             Catch ex As Exception

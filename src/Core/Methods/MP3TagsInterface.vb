@@ -131,7 +131,7 @@ Public Class MP3TagsSettings
 
         SettingsWriter.Formatting = Formatting.Indented
         SettingsWriter.Indentation = 1
-        SettingsWriter.IndentChar = CType(vbTab, Char)
+        SettingsWriter.IndentChar = ControlChars.Tab
 
         Try
             MySerializer.Serialize(SettingsWriter, Me)

@@ -93,7 +93,7 @@ Public Class OwnerSettings
 
         SettingsWriter.Formatting = Formatting.Indented
         SettingsWriter.Indentation = 1
-        SettingsWriter.IndentChar = CType(vbTab, Char)
+        SettingsWriter.IndentChar = ControlChars.Tab
 
         Try
             MySerializer.Serialize(SettingsWriter, Me)

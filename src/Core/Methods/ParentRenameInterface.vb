@@ -141,7 +141,7 @@ Public Class ParentRenameSettings
 
         SettingsWriter.Formatting = Formatting.Indented
         SettingsWriter.Indentation = 1
-        SettingsWriter.IndentChar = CType(vbTab, Char)
+        SettingsWriter.IndentChar = ControlChars.Tab
 
         Try
             MySerializer.Serialize(SettingsWriter, Me)

@@ -120,7 +120,7 @@ Public Class RegularExpressionsSettings
 
         SettingsWriter.Formatting = Formatting.Indented
         SettingsWriter.Indentation = 1
-        SettingsWriter.IndentChar = CType(vbTab, Char)
+        SettingsWriter.IndentChar = ControlChars.Tab
 
         Try
             MySerializer.Serialize(SettingsWriter, Me)

@@ -107,7 +107,7 @@ Public Class SmallestSettings
 
         SettingsWriter.Formatting = Formatting.Indented
         SettingsWriter.Indentation = 1
-        SettingsWriter.IndentChar = CType(vbTab, Char)
+        SettingsWriter.IndentChar = ControlChars.Tab
 
         Try
             MySerializer.Serialize(SettingsWriter, Me)
