@@ -163,7 +163,7 @@ Class Engine
 
 		'Initialise settings
 
-		RuntimeSettings.InterfaceCurrentFile = CStr(0)
+		RuntimeSettings.InterfaceCurrentFile = "0"
 		RuntimeSettings.InterfaceProgressValue = 0
 		RuntimeSettings.InterfaceProgressMaximum = RuntimeSettings.SourceFiles.Count
 		RuntimeSettings.InterfaceStartTime = DateTime.Now

@@ -22,7 +22,7 @@ Namespace Core
         ''' The result is the full path, not just the name. When Filename and Extension are both
         ''' on, the Extension branch cases the extension of the Filename branch's result.
         ''' </summary>
-        Friend Shared Function ProcessItem(ByVal pathAndFilename As String) As String  '   Will return just the filename and extension.
+        Friend Shared Function ProcessItem(ByVal pathAndFilename As String) As String
             Dim processedFilename As String
             Dim processedExtension As String
 

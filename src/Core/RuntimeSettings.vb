@@ -19,7 +19,7 @@ Namespace Core
     Friend Class RuntimeSettings
         Friend Shared Method As Collections.Method
         Friend Shared SourceDirectories As New List(Of String)()
-        Friend Shared SourceFiles As New List(Of String)()   'No longer used.
+        Friend Shared SourceFiles As New List(Of String)()
         Friend Shared ThreadPriority As System.Threading.ThreadPriority = System.Threading.ThreadPriority.Normal
         Friend Shared DestinationRoot As String
         Friend Shared CopyMode As Enumerations.CopyMode

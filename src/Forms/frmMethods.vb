@@ -8,7 +8,6 @@ Public Class frmMethods
     Dim MethodModified As Boolean = False
 
     Private Sub frmMethods_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim tmpMatch As Boolean = False
         Me.AcceptButton = graBottom.Button2
         Me.CancelButton = graBottom.Button1
 
@@ -26,7 +25,6 @@ Public Class frmMethods
                     ' into the grid. Because UserFired is still False, nothing is saved at that
                     ' point.
                     lvwMethod.Selected = True
-                    tmpMatch = True
                 End If
             End If
         Next

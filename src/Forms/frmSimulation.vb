@@ -123,8 +123,8 @@ Public Class frmSimulation
 			lvwOld.Items.Add(item)
 		Next
 
-		For Each old As String In RuntimeSettings.SimulationNew
-			Dim item As New ListViewItem(old)
+		For Each target As String In RuntimeSettings.SimulationNew
+			Dim item As New ListViewItem(target)
 			lvwNew.Items.Add(item)
 		Next
 

@@ -34,7 +34,7 @@ Namespace Core.Methods
                 ' IncludeFullStop makes ".txt" into folder ".txt" rather than "txt". Letter case
                 ' is kept as it appears in the file name.
                 If Settings._includeFullStop Then
-                    sFol = Ext.Substring(0)
+                    sFol = Ext
                 Else
                     sFol = Ext.Substring(1)
                 End If

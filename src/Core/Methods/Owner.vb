@@ -26,7 +26,7 @@ Public Class Owner
 
     Public Shared Function ProcessItem(ByRef pItem As ProcessItem) As String
         Dim ReturnLocation As String = ""
-        Dim Owner As New OwnerInformation
+        Dim Owner As OwnerInformation
         Owner = GetFileOwner(pItem.PathAndFile, "unknown", "unknown")
 
         ' Unlike MP3Tags, the result is not passed through ValidateFileName, and an empty result
