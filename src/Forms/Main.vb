@@ -8,7 +8,6 @@ Imports FileSieve.Profiles
 Imports FileSieve.Steps
 Imports FileSieve.GUI
 Imports BiQubic.Suite.Controls
-Imports UltraID3Lib
 Imports BiQubic.Suite.FileSystem
 
 Namespace Forms

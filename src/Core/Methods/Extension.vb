@@ -5,8 +5,6 @@ Imports System.Xml.Serialization
 Imports BiQubic.Suite
 Imports BiQubic.Suite.FileSystem
 Imports FileSieve.Common
-Imports FileSieve.Core.Statistics
-Imports FileSieve.Logging
 Imports FileSieve.Collections
 
 Namespace Core.Methods
