@@ -44,8 +44,8 @@ Namespace Common
 		Friend Shared Information As New Information
 		Friend Shared RandomiseGradientEndColourAtStartup As Boolean
 		Friend Shared Sub Load()
-			' A missing key yields priority 2; the value is stored as an integer.
-			ThreadPriority = INI.ReadInteger("Processing Thread", "Priority", 2, Locations.File.Settings)
+			' A missing key yields Normal priority; the value is stored as an integer.
+			ThreadPriority = INI.ReadInteger("Processing Thread", "Priority", Threading.ThreadPriority.Normal, Locations.File.Settings)
 			RandomiseGradientEndColourAtStartup = INI.ReadBoolean("Interface", "Randomise Gradient End Colour At Startup", False, Locations.File.Settings)
 		End Sub
 		Friend Shared Sub Save()

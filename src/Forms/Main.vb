@@ -61,7 +61,7 @@ Public Class Main
         cboThreadPriority.Items.Add("Highest")
         ' The default index 2 is Normal. Setting SelectedIndex here also raises
         ' SelectedIndexChanged, which passes the priority to the engine during load.
-        cboThreadPriority.SelectedIndex = INI.ReadInteger("Processing Thread", "Priority", 2, Locations.File.Settings)
+        cboThreadPriority.SelectedIndex = INI.ReadInteger("Processing Thread", "Priority", Threading.ThreadPriority.Normal, Locations.File.Settings)
 
         dlgOpen.InitialDirectory = Locations.Path.SourceLists
         dlgSave.InitialDirectory = Locations.Path.SourceLists

@@ -73,8 +73,8 @@ Public Class Modifiers
         AddModifier(BiQubic.Suite.Core.String.RandomCase("Random Case"), Core.Modifiers.ModifierFlag.RandomCase)
 
         ' Make word capitalisation the default for path and filename
-        cboPath.SelectedIndex = 3
-        cboFilename.SelectedIndex = 3
+        cboPath.SelectedIndex = Core.Modifiers.ModifierFlag.WordCapitalisation
+        cboFilename.SelectedIndex = Core.Modifiers.ModifierFlag.WordCapitalisation
         cboExtension.SelectedIndex = 0
     End Sub
 
