@@ -27,7 +27,7 @@ Public Class Words
         Dim wFilename As String
 
         wFilename = Path.GetFileNameWithoutExtension(pItem.File)
-        Dim PastTotalWords As Integer = Settings._TotalWords
+        Dim PastTotalWords As Integer
         If Settings._IncludeExtension = True Then wFilename = pItem.File
         Dim singleWords As String() = wFilename.Split(" ,.:!".ToCharArray)
         singleWords = BiQubic.Suite.Core.String.RemoveEmptyElementsFromStringArray(singleWords)
