@@ -96,8 +96,10 @@ Friend Class Program
                Profiles.IO.SelectMethodViaName(method)
                Main.graMain.Button2.PerformClick()
            End Sub)
-        WaitFor(Function() UI(Function() Main.txtLog.Text).Contains("Processing complete.") OrElse
-                           UI(Function() Main.txtLog.Text).Contains("Processing has been aborted."))
+        WaitFor(Function()
+                    Dim text As String = UI(Function() Main.txtLog.Text)
+                    Return text.Contains("Processing complete.") OrElse text.Contains("Processing has been aborted.")
+                End Function)
         Dim log As String = UI(Function() Main.txtLog.Text)
         ' The start-up method again, so no test sees another's choice.
         UI(Sub() Profiles.IO.SelectMethodViaName("Standard A-Z"))
