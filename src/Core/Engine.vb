@@ -257,7 +257,9 @@ Class Engine
 	End Sub
 
 	Private Shared Sub CleanUp()
-		Common.Forms.Main.tmrStatistics.Enabled = False
+		' Runs on the worker too, and the UI thread walks its timers unlocked, so the timer is
+		' stopped there.
+		ThreadSafeCallBacks.tmrStatistics_Enabled(False)
 
 		'Disallow access to processing buttons
 

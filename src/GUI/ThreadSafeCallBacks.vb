@@ -46,6 +46,10 @@ Class ThreadSafeCallBacks
 	Friend Shared Sub prgProgress_Value(ByVal Value As Integer)
 		OnMain(Sub() Common.Forms.Main.prgProgress.Value = Value)
 	End Sub
+
+	Friend Shared Sub tmrStatistics_Enabled(ByVal Value As Boolean)
+		OnMain(Sub() Common.Forms.Main.tmrStatistics.Enabled = Value)
+	End Sub
 	#End Region
 
 	#Region " Statistics "
